@@ -34,8 +34,9 @@ Public Class Form1
 
     Private Sub GetNextPage_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetNextPage.Tick
         ' PageNum only advances in DocumentCompleted, so a new page is requested only after the
-        ' previous one finishes, and at most once per page.
-        If OldPageNum <> PageNum Then
+        ' previous one finishes, and at most once per page. Requests end once PageNum reaches 100,
+        ' so pages 1 to 99 are fetched; the timer runs on, as it keeps the buttons' states.
+        If OldPageNum <> PageNum And PageNum < 100 Then
             WebBrowser1.Navigate("http://mylifeisaverage.com/index.php?page=" & PageNum)
             OldPageNum = PageNum
         End If
@@ -75,7 +76,7 @@ Public Class Form1
 
 
     Private Sub WebBrowser1_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
-        If Status.Text <> "Loading Stories" Then
+        If Status.Text <> "Loaded Stories" Then
             Status.Text = "Getting Stories"
         End If
         ' DocumentCompleted can fire for frames before the whole page is ready, so stories are
@@ -90,11 +91,6 @@ Public Class Form1
             Next
             PageNum = PageNum + 1
             NumOfStories = ListBox1.Items.Count
-        End If
-        ' The check runs after the increment, so pages 1 to 99 are fetched and page 100 is never
-        ' requested.
-        If PageNum = 100 Then
-            GetNextPage.Stop()
         End If
     End Sub
 
