@@ -19,6 +19,7 @@ Public Class Form1
                 ' The number shown is the zero-based index, so the first story reads "0/Count".
                 RichtextBox1.Text = (ListBox1.Items(NumberUpTo) & Chr(13) & Chr(13) & "This is story: " & NumberUpTo & "/" & ListBox1.Items.Count)
             ElseIf NumberUpTo = NumberonPage Then
+                NumberUpTo = NumberUpTo - 1
             End If
         End If
 
@@ -120,7 +121,7 @@ Public Class Form1
 
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Info.Label2.Text = NumOfStories & (" Stories have been loaded into Memory")
-        Info.Label3.Text = PageNum & (" Pages have been loaded into Memory")
+        Info.Label3.Text = PageNum - 1 & (" Pages have been loaded into Memory")
         Info.Show()
     End Sub
 

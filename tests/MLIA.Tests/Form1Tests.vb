@@ -67,6 +67,15 @@ Public Class Form1Tests
         form.Forward.PerformClick()
         Assert.StartsWith("Story 2", form.RichtextBox1.Text)
         Assert.Contains("This is story: 1/", form.RichtextBox1.Text)
+        ' Forward at the last story loaded so far stays on it, then shows the next one loaded.
+        Dim loaded = form.ListBox1.Items.Count
+        For k = 1 To loaded
+            form.Forward.PerformClick()
+        Next
+        Assert.Contains("This is story: " & (loaded - 1) & "/", form.RichtextBox1.Text)
+        WaitFor(Function() form.ListBox1.Items.Count > loaded)
+        form.Forward.PerformClick()
+        Assert.Contains("This is story: " & loaded & "/", form.RichtextBox1.Text)
     End Sub
 
     <Fact>
@@ -79,6 +88,14 @@ Public Class Form1Tests
         Assert.StartsWith("Story 1", form.RichtextBox1.Text)
         Assert.Contains("This is story: 0/", form.RichtextBox1.Text)
         WaitFor(Function() Not form.Back.Enabled)
+        ' After a Forward at the last story loaded, Back shows the story before it.
+        Dim loaded = form.ListBox1.Items.Count
+        For k = 1 To loaded
+            form.Forward.PerformClick()
+        Next
+        WaitFor(Function() form.Back.Enabled)
+        form.Back.PerformClick()
+        Assert.Contains("This is story: " & (loaded - 2) & "/", form.RichtextBox1.Text)
     End Sub
 
     <Fact>
@@ -97,6 +114,6 @@ Public Class Form1Tests
         form.Button1.PerformClick()
         Dim window = Application.OpenForms.OfType(Of Info)().Single()
         Assert.Equal("297 Stories have been loaded into Memory", window.Label2.Text)
-        Assert.Equal("100 Pages have been loaded into Memory", window.Label3.Text)
+        Assert.Equal("99 Pages have been loaded into Memory", window.Label3.Text)
     End Sub
 End Class
