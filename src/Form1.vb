@@ -10,7 +10,7 @@ Public Class Form1
     Dim NumOfStories
 
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Forward.Click
+    Private Sub Forward_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Forward.Click
         If ListBox1.Items.Count <> 0 Then
             ' Count is re-read because the list keeps growing as pages load.
             NumberonPage = ListBox1.Items.Count
@@ -95,7 +95,7 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Back.Click
+    Private Sub Back_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Back.Click
         If NumberUpTo <> 0 Then
             NumberonPage = ListBox1.Items.Count
             If (NumberUpTo = NumberonPage) = False Then
@@ -119,7 +119,7 @@ Public Class Form1
         NumberUpTo = x
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Info.Label2.Text = NumOfStories & (" Stories have been loaded into Memory")
         Info.Label3.Text = PageNum - 1 & (" Pages have been loaded into Memory")
         Info.Show()
