@@ -6,7 +6,7 @@ Public Class Form1
     Public NumberUpTo = -1
     Public OldPageNum = 0
     Public PageNum = 1
-    Dim Load = "First"
+    Dim LoadState = "First"
     Dim NumOfStories
 
 
@@ -53,15 +53,15 @@ Public Class Form1
                 Forward.Enabled = True
             End If
         End If
-        ' This block shows the first story once, then sets Load so it does not run again.
-        If Load = "First" Then
+        ' This block shows the first story once, then sets LoadState so it does not run again.
+        If LoadState = "First" Then
             If RichtextBox1.Text = Nothing Then
                 If ListBox1.Items.Count <> 0 Then
                     NumberonPage = ListBox1.Items.Count
                     If NumberUpTo <> NumberonPage Then
                         NumberUpTo = NumberUpTo + 1
                         RichtextBox1.Text = (ListBox1.Items(NumberUpTo) & Chr(13) & Chr(13) & "This is story: " & NumberUpTo & "/" & ListBox1.Items.Count)
-                        Load = "Not First"
+                        LoadState = "Not First"
                         Forward.Enabled = True
                         Random.Enabled = True
                         Status.Text = "Loaded Stories"
