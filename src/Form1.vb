@@ -17,7 +17,7 @@ Public Class Form1
             NumberUpTo = NumberUpTo + 1
             If NumberUpTo < NumberonPage Then
                 ' The number shown is the zero-based index, so the first story reads "0/Count".
-                RichtextBox1.Text = (ListBox1.Items(NumberUpTo) & Chr(13) & Chr(13) & "This is story: " & NumberUpTo & "/" & ListBox1.Items.Count)
+                RichtextBox1.Text = (ListBox1.Items(NumberUpTo) & vbCr & vbCr & "This is story: " & NumberUpTo & "/" & ListBox1.Items.Count)
             ElseIf NumberUpTo = NumberonPage Then
                 NumberUpTo = NumberUpTo - 1
             End If
@@ -60,7 +60,7 @@ Public Class Form1
                     NumberonPage = ListBox1.Items.Count
                     If NumberUpTo <> NumberonPage Then
                         NumberUpTo = NumberUpTo + 1
-                        RichtextBox1.Text = (ListBox1.Items(NumberUpTo) & Chr(13) & Chr(13) & "This is story: " & NumberUpTo & "/" & ListBox1.Items.Count)
+                        RichtextBox1.Text = (ListBox1.Items(NumberUpTo) & vbCr & vbCr & "This is story: " & NumberUpTo & "/" & ListBox1.Items.Count)
                         LoadState = "Not First"
                         Forward.Enabled = True
                         Random.Enabled = True
@@ -100,7 +100,7 @@ Public Class Form1
             NumberonPage = ListBox1.Items.Count
             If (NumberUpTo = NumberonPage) = False Then
                 NumberUpTo = NumberUpTo - 1
-                RichtextBox1.Text = (ListBox1.Items(NumberUpTo) & Chr(13) & Chr(13) & "This is story: " & NumberUpTo & "/" & ListBox1.Items.Count)
+                RichtextBox1.Text = (ListBox1.Items(NumberUpTo) & vbCr & vbCr & "This is story: " & NumberUpTo & "/" & ListBox1.Items.Count)
             End If
         ElseIf NumberUpTo = -1 Then
 
@@ -115,7 +115,7 @@ Public Class Form1
         ' Rnd returns a value in [0, 1), so x runs from 0 to Count - 1. For example, with 30
         ' stories and Rnd = 0.999, x is 29.
         x = CInt(Int((Randomgen - y) * Rnd() + y))
-        RichtextBox1.Text = (ListBox1.Items(x) & Chr(13) & Chr(13) & "This is story: " & x & "/" & Randomgen)
+        RichtextBox1.Text = (ListBox1.Items(x) & vbCr & vbCr & "This is story: " & x & "/" & Randomgen)
         NumberUpTo = x
     End Sub
 
